@@ -4,7 +4,7 @@ Public Class MyCall
     ''' </summary>
     Public Shared Function connstring()
         Dim constring As String
-        constring = "server=203.0.113.10;database=sq_mycall;uid=sq_mycall;pwd=YOUR_PASSWORD"
+        constring = My.Settings.ConnString
         Return constring
     End Function
 End Class

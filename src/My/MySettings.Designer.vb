@@ -43,5 +43,27 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("server=127.0.0.1;database=sq_mycall;uid=sq_mycall;pwd=YOUR_PASSWORD")>  _
+        Public ReadOnly Property ConnString() As String
+            Get
+                Return CType(Me("ConnString"),String)
+            End Get
+        End Property
     End Class
+    
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
+    Friend Module MySettingsProperty
+        
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
+        Friend ReadOnly Property Settings() As Global.WebCall.My.MySettings
+            Get
+                Return Global.WebCall.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace
