@@ -21,15 +21,17 @@ Public Module TdsServer
 
     ''' <summary>Opens (or creates) the database and accepts connections on a background thread.</summary>
     Public Function Start(file As String, port As Integer) As TcpListener
-        Dim create As Boolean = Not System.IO.File.Exists(file)
+        Dim schema As String = Nothing
+        If Not System.IO.File.Exists(file) Then
+            schema = System.IO.File.ReadAllText(Path.Combine(Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location), "WebCall.sql"))
+        End If
         db = New SqliteConnection("Data Source=" & file)
         db.Open()
         Using pragma As New SqliteCommand("PRAGMA busy_timeout=5000", db)
             pragma.ExecuteNonQuery()
         End Using
-        If create Then
-            Dim schema As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "WebCall.sql")
-            Using cmd As New SqliteCommand(System.IO.File.ReadAllText(schema), db)
+        If schema IsNot Nothing Then
+            Using cmd As New SqliteCommand(schema, db)
                 cmd.ExecuteNonQuery()
             End Using
         End If
