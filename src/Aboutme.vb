@@ -20,10 +20,10 @@ Public Class Aboutme
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        System.Diagnostics.Process.Start("http://www.studio.example/")
+        MyCall.OpenUrl("http://www.studio.example/")
     End Sub
 
     Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pb_logo.Click
-        System.Diagnostics.Process.Start("http://www.studio.example/")
+        MyCall.OpenUrl("http://www.studio.example/")
     End Sub
 End Class

@@ -72,6 +72,8 @@ Public Class Fm_Calluserlist
         Me.Width = 184
         Me.Height = 460
         If Me.WindowState = FormWindowState.Minimized Then '改变主窗口的状态
+            ' Restored before hiding: Mono would show it minimized again, and hide it, on the next Show.
+            Me.WindowState = FormWindowState.Normal
             Me.Hide()
         End If
     End Sub
@@ -125,7 +127,7 @@ Public Class Fm_Calluserlist
                 ' acount reaches about 4 before the next poll and the sound usually plays once per
                 ' waiting call.
                 If acount < 3 Then '设置播放次数
-                    music.SoundLocation = "Mysound\Sent.wav" '定义WAV播放的音乐文件
+                    music.SoundLocation = IO.Path.Combine("Mysound", "Sent.wav") '定义WAV播放的音乐文件
                     music.Play()
                 Else
                     music.Stop()
@@ -303,7 +305,7 @@ Public Class Fm_Calluserlist
     End Sub
 
     Private Sub 技术在线ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 技术在线ToolStripMenuItem.Click
-        System.Diagnostics.Process.Start("http://www.support.example/")
+        MyCall.OpenUrl("http://www.support.example/")
     End Sub
 
     Private Sub 网站洽谈代码ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 网站洽谈代码ToolStripMenuItem.Click

@@ -7,4 +7,16 @@ Public Class MyCall
         constring = My.Settings.ConnString
         Return constring
     End Function
+
+    ''' <summary>
+    ''' Opens an address in the desktop's browser. Mono's Process.Start does not hand an address to
+    ''' xdg-open (it throws Win32Exception), so xdg-open is called itself when that happens.
+    ''' </summary>
+    Public Shared Sub OpenUrl(ByVal url As String)
+        Try
+            System.Diagnostics.Process.Start(url)
+        Catch ex As System.ComponentModel.Win32Exception
+            System.Diagnostics.Process.Start("xdg-open", """" & url & """")
+        End Try
+    End Sub
 End Class

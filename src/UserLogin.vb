@@ -8,6 +8,8 @@ Public Class UserLogin
         Me.Width = 260
         Me.Height = 320
         If Me.WindowState = FormWindowState.Minimized Then
+            ' Restored before hiding: Mono would show it minimized again, and hide it, on the next Show.
+            Me.WindowState = FormWindowState.Normal
             Me.Hide()
         End If
     End Sub
@@ -40,7 +42,7 @@ Public Class UserLogin
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        System.Diagnostics.Process.Start("http://www.studio.example/Onlinechat_reg.asp")
+        MyCall.OpenUrl("http://www.studio.example/Onlinechat_reg.asp")
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -142,11 +144,11 @@ Public Class UserLogin
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        System.Diagnostics.Process.Start("http://www.studio.example/")
+        MyCall.OpenUrl("http://www.studio.example/")
     End Sub
 
     Private Sub Pb_loginimage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pb_loginimage.Click
-        System.Diagnostics.Process.Start(MyWebSystemSetting.WebInfo("SystemWinformLogin_LinkUrl"))
+        MyCall.OpenUrl(MyWebSystemSetting.WebInfo("SystemWinformLogin_LinkUrl"))
     End Sub
 
     Public Sub Loginuserlist()
