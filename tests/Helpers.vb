@@ -18,6 +18,12 @@ Friend Module Db
         SqlConnection.ClearAllPools()
     End Sub
 
+    ''' <summary>Brings it back, with new pools: a pool that failed to connect goes on failing a while.</summary>
+    Sub RestartServer()
+        StartServer()
+        SqlConnection.ClearAllPools()
+    End Sub
+
     ''' <summary>The shipped setting row; site 1 "owner"/"secret" (Off), site 2 "locked"/"pw" (blocked); no calls.</summary>
     Sub Reset()
         StartServer()
@@ -80,7 +86,7 @@ Friend Module Ui
         Dim shown As String = Nothing
         Dim timer As New Windows.Forms.Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
-                                   For Each box As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                   For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) Not f.InvokeRequired).ToArray()
                                        Dim text As Reflection.FieldInfo = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                        If text IsNot Nothing Then
                                            shown = box.Text & ": " & CStr(text.GetValue(box))
@@ -94,8 +100,14 @@ Friend Module Ui
         Return shown
     End Function
 
+    ''' <summary>The newest open form of that type on this thread, or Nothing (Mono lists closed ones too).</summary>
     Function OpenForm(Of T As Form)() As T
-        Return Application.OpenForms.OfType(Of T)().LastOrDefault()
+        Return Application.OpenForms.OfType(Of T)().Where(Function(f) Not f.IsDisposed AndAlso Not f.InvokeRequired).LastOrDefault()
+    End Function
+
+    ''' <summary>A form's menu item, by the name it has in the designer.</summary>
+    Function MenuItem(form As Form, name As String) As ToolStripMenuItem
+        Return CType(form.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form), ToolStripMenuItem)
     End Function
 
     ''' <summary>Shows the login window as My.Application does and logs in; gives the main window, if one opened.</summary>

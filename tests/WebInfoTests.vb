@@ -1,0 +1,11 @@
+''' <summary>Job 13 of shared/JOBS.md: MyWebSystemSetting.WebInfo, through the SQL Server stand-in.</summary>
+Public Class WebInfoTests
+    <Fact>
+    Sub WebInfo_ReadsTheSettingRowOrGivesEmpty()
+        Db.Reset()
+        Assert.Equal("http://localhost/webcall/", Global.WebCall.MyWebSystemSetting.WebInfo("SystemUrl"))
+        Assert.Equal("5", Global.WebCall.MyWebSystemSetting.WebInfo("SystemIcoCountClient"))
+        Db.Sql("delete from MyWebSetting")
+        Assert.Equal("", Global.WebCall.MyWebSystemSetting.WebInfo("SystemUrl"))
+    End Sub
+End Class
