@@ -72,8 +72,6 @@ Public Class Fm_Calluserlist
         Me.Width = 184
         Me.Height = 460
         If Me.WindowState = FormWindowState.Minimized Then '改变主窗口的状态
-            ' Restored before hiding: Mono would show it minimized again, and hide it, on the next Show.
-            Me.WindowState = FormWindowState.Normal
             Me.Hide()
         End If
     End Sub
@@ -83,11 +81,23 @@ Public Class Fm_Calluserlist
         Me.Show()
         Me.Activate()
         Me.WindowState = FormWindowState.Normal
+        ' Under Mono, Show puts a form that was hidden minimized back into the window manager's icon
+        ' state, and the Resize handler hides it again: it is shown once the manager has restored it.
+        Do While Not Me.Visible AndAlso Me.WindowState = FormWindowState.Minimized
+            Application.DoEvents()
+        Loop
+        Me.Show()
     End Sub
     Private Sub 洽谈室主界面ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 洽谈室主界面ToolStripMenuItem.Click
         Me.Show()
         Me.Activate()
         Me.WindowState = FormWindowState.Normal
+        ' Under Mono, Show puts a form that was hidden minimized back into the window manager's icon
+        ' state, and the Resize handler hides it again: it is shown once the manager has restored it.
+        Do While Not Me.Visible AndAlso Me.WindowState = FormWindowState.Minimized
+            Application.DoEvents()
+        Loop
+        Me.Show()
     End Sub
 
     ''' <summary>

@@ -8,8 +8,6 @@ Public Class UserLogin
         Me.Width = 260
         Me.Height = 320
         If Me.WindowState = FormWindowState.Minimized Then
-            ' Restored before hiding: Mono would show it minimized again, and hide it, on the next Show.
-            Me.WindowState = FormWindowState.Normal
             Me.Hide()
         End If
     End Sub
@@ -140,6 +138,12 @@ Public Class UserLogin
         Me.Show()
         Me.Activate()
         Me.WindowState = FormWindowState.Normal
+        ' Under Mono, Show puts a form that was hidden minimized back into the window manager's icon
+        ' state, and the Resize handler hides it again: it is shown once the manager has restored it.
+        Do While Not Me.Visible AndAlso Me.WindowState = FormWindowState.Minimized
+            Application.DoEvents()
+        Loop
+        Me.Show()
 
     End Sub
 

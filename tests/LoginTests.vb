@@ -91,7 +91,7 @@ Public Class LoginTests
                 Dim window As UserLogin = Forms.UserLogin
                 window.Show()
                 window.WindowState = FormWindowState.Minimized
-                Assert.True(WaitFor(Function() Not window.Visible AndAlso window.WindowState = FormWindowState.Normal))
+                Assert.True(WaitFor(Function() Not window.Visible))
                 Raise(window.MyNotifyIcon, "OnDoubleClick", EventArgs.Empty)
                 Assert.True(window.Visible)
                 Assert.Equal(FormWindowState.Normal, window.WindowState)

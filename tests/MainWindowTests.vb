@@ -114,11 +114,11 @@ Public Class MainWindowTests
         Run(Sub()
                 Dim main As Fm_Calluserlist = LogIn("owner", "secret")
                 main.WindowState = FormWindowState.Minimized
-                Assert.True(WaitFor(Function() Not main.Visible AndAlso main.WindowState = FormWindowState.Normal))
+                Assert.True(WaitFor(Function() Not main.Visible))
                 Raise(main.MyNotifyIcon, "OnDoubleClick", EventArgs.Empty)
                 Assert.True(main.Visible)
                 main.WindowState = FormWindowState.Minimized
-                Assert.True(WaitFor(Function() Not main.Visible AndAlso main.WindowState = FormWindowState.Normal))
+                Assert.True(WaitFor(Function() Not main.Visible))
                 main.洽谈室主界面ToolStripMenuItem.PerformClick()
                 Assert.True(main.Visible)
             End Sub)
