@@ -81,23 +81,13 @@ Public Class Fm_Calluserlist
         Me.Show()
         Me.Activate()
         Me.WindowState = FormWindowState.Normal
-        ' Under Mono, Show puts a form that was hidden minimized back into the window manager's icon
-        ' state, and the Resize handler hides it again: it is shown once the manager has restored it.
-        Do While Not Me.Visible AndAlso Me.WindowState = FormWindowState.Minimized
-            Application.DoEvents()
-        Loop
-        Me.Show()
+        MyCall.ShowWhenRestored(Me)
     End Sub
     Private Sub 洽谈室主界面ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 洽谈室主界面ToolStripMenuItem.Click
         Me.Show()
         Me.Activate()
         Me.WindowState = FormWindowState.Normal
-        ' Under Mono, Show puts a form that was hidden minimized back into the window manager's icon
-        ' state, and the Resize handler hides it again: it is shown once the manager has restored it.
-        Do While Not Me.Visible AndAlso Me.WindowState = FormWindowState.Minimized
-            Application.DoEvents()
-        Loop
-        Me.Show()
+        MyCall.ShowWhenRestored(Me)
     End Sub
 
     ''' <summary>

@@ -19,4 +19,16 @@ Public Class MyCall
             System.Diagnostics.Process.Start("xdg-open", """" & url & """")
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Ends the tray icon's restore of a form. Under Mono, Show puts a form that was hidden minimized
+    ''' back into the window manager's icon state, and its Resize handler hides it again: it is shown
+    ''' once the manager has restored it.
+    ''' </summary>
+    Public Shared Sub ShowWhenRestored(ByVal fm As Form)
+        Do While Not fm.Visible AndAlso fm.WindowState = FormWindowState.Minimized
+            Application.DoEvents()
+        Loop
+        fm.Show()
+    End Sub
 End Class

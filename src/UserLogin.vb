@@ -138,12 +138,7 @@ Public Class UserLogin
         Me.Show()
         Me.Activate()
         Me.WindowState = FormWindowState.Normal
-        ' Under Mono, Show puts a form that was hidden minimized back into the window manager's icon
-        ' state, and the Resize handler hides it again: it is shown once the manager has restored it.
-        Do While Not Me.Visible AndAlso Me.WindowState = FormWindowState.Minimized
-            Application.DoEvents()
-        Loop
-        Me.Show()
+        MyCall.ShowWhenRestored(Me)
 
     End Sub
 
