@@ -59,7 +59,7 @@ Public Class AccountTests
         Dim before As Object = Db.Sql("select " & field & " from MyWebSite where SiteID = @p0", 1)
         Run(Sub()
                 Dim account As MyAccount = OpenAccount()
-                Dim box As TextBox = CType(GetType(MyAccount).GetProperty("Tb_" & field, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(account), TextBox)
+                Dim box As TextBox = Designed(Of TextBox)(account, "Tb_" & field)
                 box.Text = ""
                 account.Tb_SiteContactTel.Text = If(field = "SiteContactTel", "", "020-5678")
                 Assert.Equal("错误: " & message, MsgBoxOf(Sub() account.Button1.PerformClick()))

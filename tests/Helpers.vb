@@ -105,9 +105,9 @@ Friend Module Ui
         Return Application.OpenForms.OfType(Of T)().Where(Function(f) Not f.IsDisposed AndAlso Not f.InvokeRequired).LastOrDefault()
     End Function
 
-    ''' <summary>A form's menu item, by the name it has in the designer.</summary>
-    Function MenuItem(form As Form, name As String) As ToolStripMenuItem
-        Return CType(form.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form), ToolStripMenuItem)
+    ''' <summary>A form's control or menu item, by the name it has in the designer.</summary>
+    Function Designed(Of T)(form As Form, name As String) As T
+        Return CType(form.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form), T)
     End Function
 
     ''' <summary>Shows the login window as My.Application does and logs in; gives the main window, if one opened.</summary>

@@ -74,7 +74,7 @@ Public Class LoginTests
         Db.Reset()
         Run(Sub()
                 Dim main As Fm_Calluserlist = LogIn("owner", "secret")
-                MenuItem(main, item).PerformClick()
+                Designed(Of ToolStripMenuItem)(main, item).PerformClick()
                 Assert.True(Forms.UserLogin.Visible)
                 Assert.Equal("", Forms.UserLogin.Tb_password.Text)
                 Assert.Equal("", Forms.UserLogin.Lb_error.Text)

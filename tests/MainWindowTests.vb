@@ -63,7 +63,7 @@ Public Class MainWindowTests
         Run(Sub()
                 Forms.UserLogin.Cb_SiteWebIcoStats.Checked = stealth
                 Dim main As Fm_Calluserlist = LogIn("owner", "secret")
-                MenuItem(main, item).PerformClick()
+                Designed(Of ToolStripMenuItem)(main, item).PerformClick()
                 Assert.Equal(shown, main.Lb_state.Text)
                 Assert.Equal(stored = "On", main.在线ToolStripMenuItem.Checked)
                 Assert.Equal(stored = "On", main.在线ToolStripMenuItem1.Checked)

@@ -187,20 +187,20 @@ Public Module TdsServer
     End Sub
 
     Private Function WriteResult(w As BinaryWriter, reader As SqliteDataReader) As Long
-        Dim types(reader.FieldCount - 1) As Type
+        Dim infos(reader.FieldCount - 1)() As Byte
         w.Write(CByte(&H81)) : w.Write(CUShort(reader.FieldCount))
         For i As Integer = 0 To reader.FieldCount - 1
-            types(i) = reader.GetFieldType(i)
+            infos(i) = TypeInfo(reader.GetFieldType(i))
             w.Write(0) ' user type
             w.Write(CUShort(1)) ' nullable
-            w.Write(TypeInfo(types(i)))
+            w.Write(infos(i))
             WriteBVarchar(w, reader.GetName(i))
         Next
         Dim rows As Long = 0
         Do While reader.Read()
             w.Write(CByte(&HD1))
             For i As Integer = 0 To reader.FieldCount - 1
-                WriteValue(w, types(i), reader.GetValue(i))
+                WriteValue(w, infos(i), reader.GetValue(i))
             Next
             rows += 1
         Loop
@@ -218,8 +218,7 @@ Public Module TdsServer
         End Select
     End Function
 
-    Private Sub WriteValue(w As BinaryWriter, type As Type, value As Object)
-        Dim info As Byte() = TypeInfo(type)
+    Private Sub WriteValue(w As BinaryWriter, info As Byte(), value As Object)
         If info(0) = &HE7 Then
             If IsDBNull(value) Then w.Write(UInt64.MaxValue) : Return
             Dim bytes As Byte() = Encoding.Unicode.GetBytes(Convert.ToString(value, Globalization.CultureInfo.InvariantCulture))
