@@ -17,6 +17,7 @@ Public Class Fm_Calluserlist
         ' Logout runs first so the status is set to Off before the process ends; closing the
         ' window ends the program rather than hiding it.
         Logout(siteid) '退出登陆声明
+        MyCall.BeforeExit()
         System.Environment.Exit(0) '离开系统
         Application.Exit() '彻底清除程序
     End Sub
@@ -102,6 +103,7 @@ Public Class Fm_Calluserlist
 
     Private Sub 退出ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 退出ToolStripMenuItem.Click '退出
         Logout(siteid)
+        MyCall.BeforeExit()
         System.Environment.Exit(0) '离开系统
         Application.Exit() '彻底清除程序
     End Sub
@@ -284,6 +286,7 @@ Public Class Fm_Calluserlist
 
     Private Sub 退出ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 退出ToolStripMenuItem1.Click
         Logout(siteid)
+        MyCall.BeforeExit()
         System.Environment.Exit(0) '离开系统
         Application.Exit() '彻底清除程序
     End Sub

@@ -31,4 +31,19 @@ Public Class MyCall
         Loop
         fm.Show()
     End Sub
+
+    ''' <summary>
+    ''' Readies the windows for Environment.Exit under Mono: a tray icon still shown is removed by its
+    ''' finalizer through the stopped UI thread, which hangs with a system tray, and the login window,
+    ''' shown again after a new password, throws in its finalizer (exit code 255) unless disposed.
+    ''' </summary>
+    Public Shared Sub BeforeExit()
+        For Each fm As UserLogin In Application.OpenForms.OfType(Of UserLogin)().ToArray()
+            fm.MyNotifyIcon.Visible = False
+            fm.Dispose()
+        Next
+        For Each fm As Fm_Calluserlist In Application.OpenForms.OfType(Of Fm_Calluserlist)()
+            fm.MyNotifyIcon.Visible = False
+        Next
+    End Sub
 End Class

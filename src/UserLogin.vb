@@ -15,6 +15,7 @@ Public Class UserLogin
 #End Region
     Private Sub UserLogin_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
+        MyCall.BeforeExit()
         Me.Dispose()
         Environment.Exit(0)
     End Sub

@@ -80,15 +80,19 @@ Public Class MainWindowTests
     <InlineData("main-tray")>
     <InlineData("main-menu")>
     <InlineData("main-close")>
+    <InlineData("account-main-close")>
     Sub Exit_EndsTheProcess(path As String)
         Db.Reset()
         Dim start As New Diagnostics.ProcessStartInfo("mono", """" & Reflection.Assembly.GetExecutingAssembly().Location & """ " & path)
         start.UseShellExecute = False
         Using child As Diagnostics.Process = Diagnostics.Process.Start(start)
-            Assert.True(child.WaitForExit(60000))
+            ' A child that hangs is ended, so that it holds no output pipe of the run.
+            Dim ended As Boolean = child.WaitForExit(60000)
+            If Not ended Then child.Kill()
+            Assert.True(ended)
             Assert.Equal(0, child.ExitCode)
         End Using
-        If path.StartsWith("main") Then
+        If path.Contains("main") Then
             ' Logging in set On; Logout set it Off again before the process ended.
             Assert.Equal("Off", Db.Sql("select SiteWebIcoStats from MyWebSite where SiteID = @p0", 1))
         End If
