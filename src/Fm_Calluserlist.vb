@@ -164,6 +164,8 @@ Public Class Fm_Calluserlist
             Webcode.Close()
             Me.Hide()
             MyNotifyIcon.Visible = False
+            MyTimer.Stop()
+            TimerIco.Stop()
         End Try
     End Sub
 
@@ -255,6 +257,9 @@ Public Class Fm_Calluserlist
         Webcode.Close()
         Me.Hide()
         MyNotifyIcon.Visible = False
+        MyTimer.Stop()
+        TimerIco.Stop()
+        Logout(siteid)
     End Sub
 
     Private Sub 注销ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 注销ToolStripMenuItem.Click
@@ -268,6 +273,9 @@ Public Class Fm_Calluserlist
         Webcode.Close()
         Me.Hide()
         MyNotifyIcon.Visible = False
+        MyTimer.Stop()
+        TimerIco.Stop()
+        Logout(siteid)
     End Sub
 
     ''' <summary>

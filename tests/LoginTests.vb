@@ -81,7 +81,9 @@ Public Class LoginTests
                 Assert.True(Forms.UserLogin.MyNotifyIcon.Visible)
                 Assert.False(main.Visible)
                 Assert.False(main.MyNotifyIcon.Visible)
+                Assert.False(main.MyTimer.Enabled)
             End Sub)
+        Assert.Equal("Off", Db.Sql("select SiteWebIcoStats from MyWebSite where SiteID = @p0", 1))
     End Sub
 
     <Fact>

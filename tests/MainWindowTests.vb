@@ -48,6 +48,7 @@ Public Class MainWindowTests
                 End Try
                 Assert.False(main.Visible)
                 Assert.False(main.MyNotifyIcon.Visible)
+                Assert.False(main.MyTimer.Enabled)
                 Assert.True(Forms.UserLogin.MyNotifyIcon.Visible)
                 Assert.Equal("", Forms.UserLogin.Tb_password.Text)
             End Sub)
