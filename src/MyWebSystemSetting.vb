@@ -9,10 +9,10 @@ Public Class MyWebSystemSetting
         Dim sqlCmd As New SqlCommand(CmdString, sqlCon)
         Dim returnitem As String
         Dim sdr As SqlDataReader = sqlCmd.ExecuteReader()
-        ' Only the first row is read; no rows gives an empty string.
+        ' Only the first row is read; no rows, or a null there, gives an empty string.
         If sdr.HasRows Then
             sdr.Read()
-            returnitem = sdr.Item(0)
+            returnitem = sdr.Item(0).ToString()
         Else
             returnitem = ""
         End If
