@@ -1,9 +1,4 @@
 Public Class Aboutme
-    Private Sub Aboutme_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dispose()
-        Close()
-    End Sub
-
     Private Sub Aboutme_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = "关于即时通V3.0"
         ' Relative paths resolve against the working directory. A missing icon file throws here.
