@@ -172,12 +172,13 @@ Public Class UserLogin
             sr = New System.IO.StreamReader(path, True)
             While sr.Peek > 0
                 recordstr = sr.ReadLine()
+                If recordstr = t Then Exit While
             End While
             sr.Close()
             sr = Nothing
         End If
         Dim sw As New System.IO.StreamWriter(path, True)
-        If InStr(recordstr, t) <= 0 Then
+        If recordstr <> t Then
             sw.WriteLine(t)
         End If
         sw.Close()
