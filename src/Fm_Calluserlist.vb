@@ -5,12 +5,11 @@ Public Class Fm_Calluserlist
     ''' <summary>
     ''' Holds 0 or 1 for the flashing icon.
     ''' </summary>
-    Dim a As Integer '设置ICO图标变量
+    Dim flashico As Integer '设置ICO图标变量
     ''' <summary>
-    ''' Declared as String but used as a number: VB converts it for the increment and for the
-    ''' comparison with 3.
+    ''' Counts the flashing icon's ticks; the sound plays while it is below 3.
     ''' </summary>
-    Dim acount As String = 0
+    Dim flashcount As Integer = 0
     Dim thisico As String
 
     Private Sub Fm_Calluserlist_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -116,19 +115,19 @@ Public Class Fm_Calluserlist
             Dim Cmd As New SqlCommand("select CallID from MyWebCall where CallWebSiteID=@site and CallWebUserName='WebMaster' and CallWebIsClient=0 and CallHist_Service=0", Cn) '1表示洽谈中 0表示未接听 0表示WebMaster用户
             ' A null siteid is sent as an empty string.
             Cmd.Parameters.AddWithValue("@site", If(siteid, ""))
-            Dim str As Integer
+            Dim callid As Integer
             ' No matching row gives Nothing, which converts to 0, so only a CallID above 0 counts
             ' as a waiting visitor call.
-            str = Cmd.ExecuteScalar
-            If str > 0 Then '判断是否有网站访客Call信息
+            callid = Cmd.ExecuteScalar
+            If callid > 0 Then '判断是否有网站访客Call信息
                 Me.TimerIco.Interval = 500
                 Me.TimerIco.Start() '定时器设置，时间以毫秒为单位，一秒钟＝1000毫秒
 
                 Dim music As New System.Media.SoundPlayer '定义声音播放
-                ' TimerIco adds 1 to acount every 500 ms while MyTimer polls every 2000 ms, so
-                ' acount reaches about 4 before the next poll and the sound usually plays once per
-                ' waiting call.
-                If acount < 3 Then '设置播放次数
+                ' TimerIco adds 1 to flashcount every 500 ms while MyTimer polls every 2000 ms, so
+                ' flashcount reaches about 4 before the next poll and the sound usually plays once
+                ' per waiting call.
+                If flashcount < 3 Then '设置播放次数
                     music.SoundLocation = IO.Path.Combine("Mysound", "Sent.wav") '定义WAV播放的音乐文件
                     music.Play()
                 Else
@@ -136,9 +135,9 @@ Public Class Fm_Calluserlist
                 End If
                 music = Nothing
             Else
-                ' Resetting acount only when no call is waiting lets the next new call play the
-                ' sound again.
-                acount = 0
+                ' Resetting flashcount only when no call is waiting lets the next new call play
+                ' the sound again.
+                flashcount = 0
                 TimerIco.Stop() '在没有用户Call的情况下停止定时器
                 ' Restores the icon of the current state after flashing stops, with Call used if
                 ' viewmystate has not set one yet.
@@ -170,14 +169,14 @@ Public Class Fm_Calluserlist
     End Sub
 
     Private Sub TimerIco_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerIco.Tick
-        acount = acount + 1
-        ' a switches between 0 and 1 on each tick, so the tray icon alternates between call and
-        ' chat every 500 ms.
-        If a = 0 Then
+        flashcount = flashcount + 1
+        ' flashico switches between 0 and 1 on each tick, so the tray icon alternates between
+        ' call and chat every 500 ms.
+        If flashico = 0 Then
             MyNotifyIcon.Icon = New System.Drawing.Icon("MyIco\" & "call" & ".ico")
-            a = 1
+            flashico = 1
         Else
-            a = 0
+            flashico = 0
             MyNotifyIcon.Icon = New System.Drawing.Icon("MyIco\" & "chat" & ".ico") '定义ICO图标
         End If
         MyNotifyIcon.Text = "有人Call你" '设置ICO文本信息
