@@ -48,7 +48,7 @@ Public Class MyAccount
             Dim i As Integer
             Dim myIco As String = reader.Item("SiteWebIcoClient")
             For i = 0 To MyWebSystemSetting.WebInfo("SystemIcoCountClient") - 1
-                Cb_SiteWebIcoClient.Items.Add("样式" & CStr(i))
+                Cb_SiteWebIcoClient.Items.Add("样式" & i)
 
                 If i.ToString() = myIco Then
                     Cb_SiteWebIcoClient.SelectedIndex = i

@@ -3,9 +3,7 @@ Public Class MyCall
     ''' MyWebSystemSetting.WebInfo opens its connection with this string.
     ''' </summary>
     Public Shared Function connstring()
-        Dim constring As String
-        constring = My.Settings.ConnString
-        Return constring
+        Return My.Settings.ConnString
     End Function
 
     ''' <summary>

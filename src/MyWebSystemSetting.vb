@@ -5,7 +5,7 @@ Public Class MyWebSystemSetting
         sqlCon.Open()
         Dim CmdString As String
         ' Doubling each ] keeps the name one bracketed identifier, e.g. a]b becomes [a]]b].
-        CmdString = "select [" & Replace(CStr(useritem), "]", "]]") & "] from MyWebSetting"
+        CmdString = "select [" & Replace(useritem, "]", "]]") & "] from MyWebSetting"
         Dim sqlCmd As New SqlCommand(CmdString, sqlCon)
         Dim returnitem As String
         Dim sdr As SqlDataReader = sqlCmd.ExecuteReader()

@@ -6,7 +6,7 @@ Public Class Webcode
         Me.Width = 525
         Me.Height = 410
         Me.Icon = New Icon("MyIco\call.ico")
-        Dim SystemUrl As String = CStr(MyWebSystemSetting.WebInfo("SystemUrl"))
+        Dim SystemUrl As String = MyWebSystemSetting.WebInfo("SystemUrl")
         ' SystemUrl is joined to the page name with no separator, so it must end with a slash.
         Tb_ClientCode.Text = "<script src=" & """" & SystemUrl & "CallClient.aspx?site=" & siteid & "&CallUN=WebMaster""></script>"
         Tb_ServiceCode.Text = "<script src=" & """" & SystemUrl & "ServiceCallState.aspx?site=" & siteid & "&CallUN=WebMaster""></script>"
@@ -38,8 +38,8 @@ Public Class Webcode
     ''' Load builds both snippets from siteid, so call this before the form is shown; later calls
     ''' leave the text unchanged.
     ''' </summary>
-    Public Sub defaultfm(ByVal myfm As Object, ByVal myite As Object)
-        fm = DirectCast(myfm, Fm_Calluserlist)
-        siteid = CStr(myite)
+    Public Sub defaultfm(ByVal myfm As Object, ByVal mysite As Object)
+        fm = myfm
+        siteid = mysite
     End Sub
 End Class
