@@ -1,6 +1,6 @@
 Imports WebCall
 
-''' <summary>Job 8 of shared/JOBS.md: 系统设置 (MyAccount).</summary>
+''' <summary>系统设置 (MyAccount).</summary>
 Public Class AccountTests
     Private Shared Function OpenAccount() As MyAccount
         Dim main As Fm_Calluserlist = LogIn("owner", "secret")

@@ -1,6 +1,6 @@
 Imports WebCall
 
-''' <summary>Job 11 of shared/JOBS.md: each link opens its address in the desktop's browser.</summary>
+''' <summary>Each link opens its address in the desktop's browser.</summary>
 Public Class LinkTests
     Private Shared ReadOnly Opened As String = Path.Combine(Path.GetTempPath(), "webcall-opened-" & Diagnostics.Process.GetCurrentProcess().Id & ".txt")
 

@@ -1,6 +1,6 @@
 Imports WebCall
 
-''' <summary>Jobs 1, 2, 6 and 12 of shared/JOBS.md: the login window, logging in and out, the tray.</summary>
+''' <summary>The login window, logging in and out, the tray.</summary>
 Public Class LoginTests
     <Fact>
     Sub Start_ShowsLoginWindowWithPictureAndRememberedNames()

@@ -1,6 +1,6 @@
 Imports WebCall
 
-''' <summary>Jobs 3, 4, 5, 7, 9 and 12 of shared/JOBS.md: the main window after logging in.</summary>
+''' <summary>The main window after logging in.</summary>
 Public Class MainWindowTests
     <Fact>
     Sub MainWindow_ShowsStatusAndChatPageAndStartsPolling()

@@ -1,4 +1,4 @@
-''' <summary>Job 13 of shared/JOBS.md: MyWebSystemSetting.WebInfo, through the SQL Server stand-in.</summary>
+''' <summary>MyWebSystemSetting.WebInfo, through the SQL Server stand-in.</summary>
 Public Class WebInfoTests
     <Fact>
     Sub WebInfo_ReadsTheSettingRowOrGivesEmpty()
